@@ -17,7 +17,7 @@ Public Class Form1
             Dim drive As String = drives(i)
 
             'ノードの作成
-            Dim tn As New TreeNode(drive.Replace("\", ""))
+            Dim tn As New TreeNode(drive.Replace(Path.DirectorySeparatorChar, ""))
 
             'ノードを追加
             TreeView1.Nodes.Add(tn)
@@ -127,7 +127,7 @@ Public Class Form1
         now_Path = node.FullPath
 
         'ドライブ直下の場合
-        If now_Path(now_Path.Length - 1) = (":") Then
+        If now_Path = "" OrElse now_Path(now_Path.Length - 1) = (":") Then
             now_Path += "\"
         End If
 
@@ -263,7 +263,7 @@ Public Class Form1
 
         Dim i As Object
 
-        If Folder_Su > 0 Then
+        If Folder_Su >= 0 Then
             TextBox1.Text = "＊＊ ＦＯＬＤＥＲＳ ＊＊＊＊＊" & vbCrLf
             TextBox1.Text += "       │ " & vbCrLf
         End If
@@ -272,7 +272,7 @@ Public Class Form1
         Next
 
         TextBox1.Text += vbCrLf & vbCrLf
-        If File_Su > 0 Then
+        If File_Su >= 0 Then
             TextBox1.Text += "＊＊ ＦＩＬＥＳ ＊＊＊＊＊＊＊" & vbCrLf
             TextBox1.Text += "       │ " & vbCrLf
         End If
@@ -288,6 +288,9 @@ Public Class Form1
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
+        ' Mono's printer Graphics draws in points, not in the 1/100 inch of Windows, which would put
+        ' the studio line past the sheet's edge.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
         e.Graphics.DrawString(now_Path, Me.Font, Brushes.Black, 100, 100)
         e.Graphics.DrawString(TextBox1.Text, Me.Font, Brushes.Black, 100, 150)
         e.Graphics.DrawString("Sora ＆ Rin Studio", Me.Font, Brushes.Black, 650, 80)
