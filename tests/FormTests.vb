@@ -109,7 +109,7 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Print_SendsPathHeadersAndNamesToTheDefaultPrinter()
+    Public Sub Print_SendsStudioLinePathHeadersAndNamesToTheDefaultPrinter()
         MakeDir("only")
         MakeFile(1, "b.txt")
         MakeFile(1, "a.txt")
@@ -117,7 +117,7 @@ Public Class FormTests
         Dim pdfDir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim since = DateTime.Now.AddSeconds(-1)
         form.Button2.PerformClick()
-        Dim parts = {root.Replace("/", "\"), "＊＊ ＦＯＬＤＥＲＳ", "only", "＊＊ ＦＩＬＥＳ", "a.txt", "b.txt"}
+        Dim parts = {"Sora ＆ Rin Studio", root.Replace("/", "\"), "＊＊ ＦＯＬＤＥＲＳ", "only", "＊＊ ＦＩＬＥＳ", "a.txt", "b.txt"}
         Dim text = ""
         For i = 1 To 60
             If Directory.Exists(pdfDir) Then
