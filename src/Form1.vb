@@ -6,6 +6,7 @@ Public Class Form1
     Private now_Path As String
     Private File_Su, Folder_Su As Integer
     Private File_Name(1000), Folder_Name(1000) As String
+    Private print_Line As Integer   ' The TextBox1 line that the next page starts with.
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
@@ -141,6 +142,11 @@ Public Class Form1
             dirs = inf.GetDirectories
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' The path already names the new folder, so the old folder's list and counts go too.
+            ListView1.Items.Clear()
+            Folder_Su = -1
+            File_Su = -1
+            StatusStrip1.Items(0).Text = ""
             Exit Sub
         End Try
 
@@ -280,6 +286,7 @@ Public Class Form1
             TextBox1.Text += File_Name(i) + vbCrLf
         Next
 
+        print_Line = 0
         ' Print raises PrintPage, which reads TextBox1, so the box is cleared only after it
         ' returns.
         PrintDocument1.Print()
@@ -289,10 +296,20 @@ Public Class Form1
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         ' Mono's printer Graphics draws in points, not in the 1/100 inch of Windows, which would put
-        ' the studio line past the sheet's edge.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.ScaleTransform(0.72F, 0.72F)
+        ' the studio line past the sheet's edge. Mono keeps the Graphics from page to page, so the
+        ' scale is set, not multiplied.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then e.Graphics.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
         e.Graphics.DrawString(now_Path, Me.Font, Brushes.Black, 100, 100)
-        e.Graphics.DrawString(TextBox1.Text, Me.Font, Brushes.Black, 100, 150)
+        ' Each page takes the lines that fit above the bottom margin and asks for another page
+        ' while lines are left.
+        Dim lines() As String = TextBox1.Text.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split({vbCrLf}, StringSplitOptions.None)
+        Dim y As Single = 150
+        Do While print_Line < lines.Length AndAlso y + Me.Font.GetHeight(e.Graphics) <= e.MarginBounds.Bottom
+            e.Graphics.DrawString(lines(print_Line), Me.Font, Brushes.Black, 100, y)
+            y += Me.Font.GetHeight(e.Graphics)
+            print_Line += 1
+        Loop
+        e.HasMorePages = print_Line < lines.Length
         e.Graphics.DrawString("Sora ＆ Rin Studio", Me.Font, Brushes.Black, 650, 80)
         e.Graphics.DrawString(DateTime.Now.ToString(), Me.Font, Brushes.Black, 650, 100)
 

@@ -86,10 +86,20 @@ Public Class FormTests
         MakeDir("alpha")
         MakeFile(1234, "B.txt")
         MakeFile(5, "a.txt")
-        form.TreeView1.SelectedNode = RootNode()
+        Dim node = RootNode()
+        node.Expand()
+        form.TreeView1.SelectedNode = node
         Assert.Equal({"alpha|", "Zeta|", "a.txt|5", "B.txt|1,234"}, Rows())
         Assert.Equal({0, 0, -1, -1}, form.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.ImageIndex))
         Assert.EndsWith(root.Replace("/", "\"), form.Text)
+
+        ' A folder that can no longer be read leaves an empty list, not the last folder's.
+        Directory.Delete(Under({"Zeta"}))
+        Using closer As New Timer With {.Interval = 200, .Enabled = True}
+            AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
+            form.TreeView1.SelectedNode = node.Nodes(1)
+        End Using
+        Assert.Empty(Rows())
     End Sub
 
     <Fact>
@@ -113,22 +123,36 @@ Public Class FormTests
         MakeDir("only")
         MakeFile(1, "b.txt")
         MakeFile(1, "a.txt")
+        For i = 1 To 80
+            MakeFile(1, "c" & i.ToString("00"))
+        Next
         form.TreeView1.SelectedNode = RootNode()
         Dim pdfDir = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim parts = {"Sora ＆ Rin Studio", root.Replace("/", "\"), "＊＊ ＦＯＬＤＥＲＳ", "only", "＊＊ ＦＩＬＥＳ", "a.txt", "b.txt", "c80"}
         Dim since = DateTime.Now.AddSeconds(-1)
-        form.Button2.PerformClick()
-        Dim parts = {"Sora ＆ Rin Studio", root.Replace("/", "\"), "＊＊ ＦＯＬＤＥＲＳ", "only", "＊＊ ＦＩＬＥＳ", "a.txt", "b.txt"}
-        Dim text = ""
-        For i = 1 To 60
-            If Directory.Exists(pdfDir) Then
-                For Each pdf In New DirectoryInfo(pdfDir).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= since)
-                    text = Run("pdftotext", "-layout """ & pdf.FullName & """ -")
-                Next
-            End If
-            If InOrder(text, parts) Then Exit For
-            Threading.Thread.Sleep(500)
+        Dim printed As FileInfo = Nothing
+        ' A second print starts again from the first line.
+        For Each copy In {1, 2}
+            form.Button2.PerformClick()
+            Dim text = ""
+            For i = 1 To 60
+                If Directory.Exists(pdfDir) Then
+                    For Each pdf In New DirectoryInfo(pdfDir).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= since)
+                        printed = pdf
+                        text = Run("pdftotext", "-layout """ & printed.FullName & """ -")
+                    Next
+                End If
+                If InOrder(text, parts) Then Exit For
+                Threading.Thread.Sleep(500)
+            Next
+            Assert.True(InOrder(text, parts), "printed:" & vbLf & text)
+            since = printed.LastWriteTime.AddTicks(1)
         Next
-        Assert.True(InOrder(text, parts), "printed:" & vbLf & text)
+        ' The list takes two pages, and the second is drawn at the first one's place and size.
+        Dim widths = System.Text.RegularExpressions.Regex.Matches(Run("pdftotext", "-bbox """ & printed.FullName & """ -"), "xMin=""([\d.]+)"" yMin=""[\d.]+"" xMax=""([\d.]+)""[^>]*>Studio<").
+            Cast(Of System.Text.RegularExpressions.Match)().Select(Function(m) Math.Round(Val(m.Groups(2).Value) - Val(m.Groups(1).Value), 1)).ToArray()
+        Assert.Equal(2, widths.Length)
+        Assert.Equal(widths(0), widths(1))
     End Sub
 
     <Fact>
