@@ -161,7 +161,7 @@ Public Class Form1
         ' The arrays start with 1001 slots and only grow; entries past the current index are
         ' ignored.
         If dirs.Length > Folder_Name.Length Then ReDim Folder_Name(dirs.Length - 1)
-        For j As Object = 0 To dirs.Length - 1
+        For j As Integer = 0 To dirs.Length - 1
             str(0) = dirs(j).Name
 
             If j = dirs.Length - 1 Then
@@ -181,7 +181,7 @@ Public Class Form1
         Folder_Su = dirs.Length - 1
 
         If files.Length > File_Name.Length Then ReDim File_Name(files.Length - 1)
-        For j As Object = 0 To files.Length - 1
+        For j As Integer = 0 To files.Length - 1
             str(0) = files(j).Name
 
             If j = files.Length - 1 Then
@@ -267,7 +267,7 @@ Public Class Form1
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
 
-        Dim i As Object
+        Dim i As Integer
 
         If Folder_Su >= 0 Then
             TextBox1.Text = "＊＊ ＦＯＬＤＥＲＳ ＊＊＊＊＊" & vbCrLf
