@@ -43,9 +43,8 @@ Public Class Form1
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
         Dim folderName As String
-        ' This local shadows the field and holds the real count of folder rows, used only for the
-        ' "n/total" progress in the title.
-        Dim Folder_Su As Integer
+        ' The real count of folder rows, used only for the "n/total" progress in the title.
+        Dim folder_Count As Integer
         Dim path As String
 
         Dim size As Long = 0   '全フォルダを含めた全サイズ
@@ -59,19 +58,19 @@ Public Class Form1
 
         folderName = TreeView1.SelectedNode.FullPath
 
-        Folder_Su = 0
+        folder_Count = 0
         For i As Integer = 0 To ListView1.Items.Count - 1
             ' Folder rows are added with image index 0; file rows get no image index, so this
             ' separates them.
             If ListView1.Items.Item(i).ImageIndex = 0 Then
-                Folder_Su += 1
+                folder_Count += 1
             End If
         Next
 
         For i As Integer = 0 To ListView1.Items.Count - 1
             If ListView1.Items.Item(i).ImageIndex = 0 Then
 
-                Me.Text = "フォルダの中身印刷 " & CStr(i + 1) & "/" & CStr(Folder_Su) & " " & folderName & "\"
+                Me.Text = "フォルダの中身印刷 " & CStr(i + 1) & "/" & CStr(folder_Count) & " " & folderName & "\"
                 Me.Text += ListView1.Items.Item(i).SubItems.Item(0).Text
                 Me.Text += " ..."
 
