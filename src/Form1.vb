@@ -127,7 +127,7 @@ Public Class Form1
         now_Path = node.FullPath
 
         'ドライブ直下の場合
-        If now_Path = "" OrElse now_Path(now_Path.Length - 1) = (":") Then
+        If now_Path = "" OrElse now_Path(now_Path.Length - 1) = ":" Then
             now_Path += "\"
         End If
 
